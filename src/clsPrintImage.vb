@@ -1,0 +1,105 @@
+Imports System.Drawing.Printing
+
+Public Class clsPrintImage
+    Private vPrintImage As Image
+    Private vPrintEntete As String
+    Public vPrintDocument As Drawing.Printing.PrintDocument
+
+
+    ''' <summary>
+    ''' The document and its handler are created once and reused by every print and preview call.
+    ''' </summary>
+    Sub New()
+        vPrintDocument = New Drawing.Printing.PrintDocument
+        AddHandler vPrintDocument.PrintPage, AddressOf vPrintDocument_PrintPage
+    End Sub
+
+    Private Sub vPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        e.Graphics.DrawString(vPrintEntete, New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 10, 10)
+        With e.Graphics
+            .DrawImage(vPrintImage, 10, 30)
+            .Dispose()
+        End With
+
+        ' The output is always a single page; nothing continues onto a next page.
+        e.HasMorePages = False
+    End Sub
+
+    Private Sub fnAdapterImage()
+        'on redimentionne l'image pour qu'elle ne depasse pas le format
+        'par défaut de la page
+        'ne recharge  pas l'image "inutile" si elle ne depasse pas le format
+        If vPrintImage.Width < fnTailleDocument.X And vPrintImage.Height < fnTailleDocument.Y Then Exit Sub
+
+        Dim vHauteur As Object
+
+        ' The height keeps the aspect ratio at the area's width. For example, width 765 and a
+        ' 1000x500 image give 382.5, which CInt rounds to 382.
+        vHauteur = fnTailleDocument.X * vPrintImage.Height / vPrintImage.Width
+        Dim icb As New IntPtr ' initialisation vide exigée
+        Dim img As Image = vPrintImage.GetThumbnailImage(CInt(fnTailleDocument.X), CInt(vHauteur), Nothing, icb)
+        vPrintImage = img
+
+    End Sub
+
+    Private Function fnTailleDocument() As PointF
+        'donne la zone d'impression
+        Dim vPage As Printing.PageSettings
+        vPage = vPrintDocument.DefaultPageSettings
+
+
+        ' The printable area is 90% of the page bounds, so 850x1100 gives 765x990.
+        Return New PointF(vPage.Bounds.Width - (vPage.Bounds.Width * 0.1), _
+                           vPage.Bounds.Height - (vPage.Bounds.Height * 0.1))
+
+    End Function
+
+
+    Public Sub fnConfigurer()
+        Dim Dlg As New PageSetupDialog
+        Dim vPage As New PageSettings
+        Dlg.PageSettings = vPage
+        Dlg.ShowDialog()
+        vPrintDocument.DefaultPageSettings = vPage
+
+    End Sub
+
+
+    Public Sub fnImprimerImage(ByVal vfnImage As Bitmap, ByVal vfnEntete As String)
+        'imprime une image à la fenetre active
+        On Error Resume Next
+
+        Dim vDialogue As New PrintDialog
+
+        vDialogue.Document = vPrintDocument
+        Dim Reponse As DialogResult = vDialogue.ShowDialog
+        ' The image is stored and scaled only after OK, so the scaling uses the settings chosen in
+        ' the dialog.
+        If Reponse = Windows.Forms.DialogResult.OK Then
+            vPrintImage = vfnImage
+            vPrintEntete = vfnEntete
+            fnAdapterImage()
+            vPrintDocument.Print()
+        End If
+
+    End Sub
+
+
+    Public Sub fnApercu(ByVal vfnImage As Bitmap, _
+                        ByVal vfnEntete As String)
+        On Error Resume Next
+        Dim Dlg As New PrintPreviewDialog
+
+
+        Dlg.ShowIcon = False
+
+        Dlg.Document = vPrintDocument
+        vPrintImage = vfnImage
+        vPrintEntete = vfnEntete
+        fnAdapterImage()
+        Dlg.ShowDialog()
+
+    End Sub
+
+
+End Class

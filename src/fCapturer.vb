@@ -1,0 +1,172 @@
+Public Class fCapturer
+    Inherits System.Windows.Forms.Form
+
+    Public vRealiserCapture As Boolean = True
+    Public vModeCapturerFTP As Boolean = False
+    ''' <summary>
+    ''' Items 0 and 1 hold the cursor in image coordinates (screen plus vDecalageEcran); items 2 and
+    ''' 3 are read as the selection start in screen coordinates.
+    ''' </summary>
+    Dim vPositionXY(3) As Integer
+    Dim vBloquerX As Boolean = False
+    Dim vBloquerY As Boolean = False
+
+    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
+
+    Public Sub New()
+
+        InitializeComponent()
+        AddHandler Me.Click, AddressOf fCapturer_Click
+
+    End Sub
+
+    Private Sub fCapturer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        ' Image coordinates are screen coordinates shifted by vDecalageEcran, so this crops that
+        ' margin off the stored capture.
+        Me.BackgroundImage = vCaptureImage.Clone(New Rectangle(vDecalageEcran, vDecalageEcran, SystemInformation.VirtualScreen.Width, SystemInformation.VirtualScreen.Height), System.Drawing.Imaging.PixelFormat.DontCare)
+
+    End Sub
+
+    Private Sub fCapturer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+
+        If fnLireINI(vFichierConfig, "Config", "Astuces") Then
+
+            fAstuces1.ShowDialog()
+            fAstuces1.Dispose()
+
+        End If
+
+        ' Started only after the modal tips dialog closes, so keys pressed there are not polled.
+        TimerMain.Enabled = True
+        Shape1.BorderColor = fnCouleurReperes((fnLireINI(vFichierConfig, "Config", "Couleur")))
+        Panel1.Visible = (fnLireINI(vFichierConfig, "Config", "Loupe"))
+
+    End Sub
+
+    Private Sub TimerMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMain.Tick
+
+        If GetAsyncKeyState(Keys.Escape) Then
+
+            fnAnnulerCapture()
+            ' Exit at once, since the controls below are disposed.
+            Dispose()
+
+            Exit Sub
+
+        End If
+
+        If GetAsyncKeyState(Keys.X) Then
+
+            If vBloquerX Then
+                vBloquerX = False
+            Else
+                vBloquerX = True
+            End If
+
+        End If
+
+        If GetAsyncKeyState(Keys.Y) Then
+
+            If vBloquerY Then
+                vBloquerY = False
+            Else
+                vBloquerY = True
+            End If
+
+        End If
+
+        fnEtatInfosBlocageAxes(Label1, Label3, vBloquerX)
+        fnEtatInfosBlocageAxes(Label2, Label4, vBloquerY)
+
+        If vPositionXY(0) = MousePosition.X And vPositionXY(1) = MousePosition.Y Then Exit Sub
+
+        If Not vBloquerX Then vPositionXY(0) = MousePosition.X + vDecalageEcran
+        If Not vBloquerY Then vPositionXY(1) = MousePosition.Y + vDecalageEcran
+
+        ' The 28 x 28 area centred on the cursor is stretched into the 160 px loupe. It reaches 14
+        ' px past the cursor, so Clone fails unless vCaptureImage extends that far beyond the
+        ' screen.
+        objLoupe.Image = vCaptureImage.Clone(New Rectangle(vPositionXY(0) - 14, vPositionXY(1) - 14, 28, 28), System.Drawing.Imaging.PixelFormat.DontCare)
+
+        Dim G As Graphics = Graphics.FromImage(objLoupe.Image)
+        G.DrawLine(New Pen(Shape1.BorderColor), 14, 0, 14, objLoupe.Height)
+        G.DrawLine(New Pen(Shape1.BorderColor), 0, 14, objLoupe.Width, 14)
+
+        Label1.Text = "X : " & vPositionXY(0) - vDecalageEcran
+        Label2.Text = "Y : " & vPositionXY(1) - vDecalageEcran
+
+        If Shape1.Visible Then
+
+            ' The +1 counts both edge pixels: start 10, cursor 19 gives 10.
+            Label3.Text = "L : " & Math.Abs((vPositionXY(0) - vDecalageEcran) - vPositionXY(2) + 1)
+            Label4.Text = "H : " & Math.Abs((vPositionXY(1) - vDecalageEcran) - vPositionXY(3) + 1)
+
+            fnRectangleSelection()
+
+        End If
+
+    End Sub
+
+    Public Sub fnRectangleSelection()
+
+        Dim vTemp(3) As Integer
+        vTemp(0) = vPositionXY(2)
+        vTemp(1) = vPositionXY(3)
+        vTemp(2) = (vPositionXY(0) - vDecalageEcran) - vPositionXY(2)
+        vTemp(3) = (vPositionXY(1) - vDecalageEcran) - vPositionXY(3)
+
+        ' Dragging left or up makes the cursor the top-left corner: start 100, cursor 40 gives
+        ' Left 40, Width 60.
+        If vTemp(2) < 0 Then
+
+            vTemp(0) = vPositionXY(0) - vDecalageEcran
+            vTemp(2) = Math.Abs(vTemp(2))
+
+        End If
+
+        If vTemp(3) < 0 Then
+
+            vTemp(1) = vPositionXY(1) - vDecalageEcran
+            vTemp(3) = Math.Abs(vTemp(3))
+
+        End If
+
+        Shape1.Left = vTemp(0)
+        Shape1.Top = vTemp(1)
+        Shape1.Width = vTemp(2)
+        Shape1.Height = vTemp(3)
+
+    End Sub
+
+    ''' <summary>
+    ''' The panel swaps corners to get out from under the cursor; Left = 15 tells which corner it is
+    ''' in.
+    ''' </summary>
+    Private Sub Panel1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseEnter
+
+        If Panel1.Left = 15 Then
+
+            Panel1.Left = SystemInformation.VirtualScreen.Width - Panel1.Width - 15
+            Panel1.Top = SystemInformation.VirtualScreen.Height - Panel1.Height - 15
+
+        Else
+
+            Panel1.Left = 15
+            Panel1.Top = 15
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' The loupe covers most of the panel, so the cursor can enter it without raising the panel's
+    ''' event.
+    ''' </summary>
+    Private Sub objLoupe_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles objLoupe.MouseEnter
+
+        Panel1_MouseEnter(sender, e)
+
+    End Sub
+
+End Class
