@@ -140,6 +140,60 @@ Public Class fCapturer
     End Sub
 
     ''' <summary>
+    ''' The first click starts the frame at the cursor; the second takes the framed part of the
+    ''' frozen screen, both edge pixels included as the L and H labels count them. In measure
+    ''' mode the second click only ends the frame.
+    ''' </summary>
+    Private Sub fCapturer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If Not Shape1.Visible Then
+            vPositionXY(2) = vPositionXY(0) - vDecalageEcran
+            vPositionXY(3) = vPositionXY(1) - vDecalageEcran
+            fnRectangleSelection()
+            Shape1.Visible = True
+            Exit Sub
+        End If
+
+        If Not vRealiserCapture Then
+            Shape1.Visible = False
+            Exit Sub
+        End If
+
+        TimerMain.Enabled = False
+        vDerniereCapture = New Rectangle(Shape1.Left, Shape1.Top, Shape1.Width + 1, Shape1.Height + 1)
+        vCaptureImage = vCaptureImage.Clone(New Rectangle(vDerniereCapture.X + vDecalageEcran, vDerniereCapture.Y + vDecalageEcran, vDerniereCapture.Width, vDerniereCapture.Height), System.Drawing.Imaging.PixelFormat.DontCare)
+        Me.Close()
+        fnTerminerCapture()
+        If vModeCapturerFTP Then fnEnvoyerFTP()
+
+    End Sub
+
+    ''' <summary>
+    ''' Sends the capture as PNG to the server and folder of the [FTP] section, named with the
+    ''' file name pattern as fnTerminerCapture names it.
+    ''' </summary>
+    Private Sub fnEnvoyerFTP()
+
+        Dim vNom As String = fnFormatNomFichier(fnLireINI(vFichierConfig, "Config", "Fichiers")) & ".png"
+        Dim vDossier As String = fnLireINI(vFichierConfig, "FTP", "Dossier")
+        Dim vAdresse As String = "ftp://" & fnLireINI(vFichierConfig, "FTP", "Serveur") & "/" & If(vDossier = "", "", vDossier & "/") & vNom
+        Try
+            Dim vRequete As Net.FtpWebRequest = CType(Net.WebRequest.Create(vAdresse), Net.FtpWebRequest)
+            vRequete.Method = Net.WebRequestMethods.Ftp.UploadFile
+            vRequete.Credentials = New Net.NetworkCredential(fnLireINI(vFichierConfig, "FTP", "Utilisateur"), fnLireINI(vFichierConfig, "FTP", "MotDePasse"))
+            Dim vFlux As New IO.MemoryStream
+            vCaptureImage.Save(vFlux, System.Drawing.Imaging.ImageFormat.Png)
+            Using vEnvoi As IO.Stream = vRequete.GetRequestStream()
+                vEnvoi.Write(vFlux.ToArray(), 0, CInt(vFlux.Length))
+            End Using
+            vRequete.GetResponse().Close()
+        Catch vErreur As Exception
+            MessageBox.Show("L'envoi vers le serveur FTP a échoué :" & vbLf & vErreur.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+
+    End Sub
+
+    ''' <summary>
     ''' The panel swaps corners to get out from under the cursor; Left = 15 tells which corner it is
     ''' in.
     ''' </summary>

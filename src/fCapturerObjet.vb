@@ -36,4 +36,34 @@ Partial Public Class fCapturerObjet
     End Sub
 #End Region
 
+#Region "Suivre la fenêtre sous le pointeur"
+    Private Sub TimerMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If GetAsyncKeyState(Keys.Escape) Then
+            fnAnnulerCapture()
+            Dispose()
+            Exit Sub
+        End If
+
+        ' GetWindowRect remplit gauche, haut, droite, bas ; la capture reste dans l'écran
+        Dim vRect As Rectangle
+        GetWindowRect(WindowFromPoint(MousePosition), vRect)
+        Dim vFenetre As Rectangle = Rectangle.Intersect(Rectangle.FromLTRB(vRect.X, vRect.Y, vRect.Width, vRect.Height), SystemInformation.VirtualScreen)
+        Shape1.Location = PointToClient(vFenetre.Location)
+        Shape1.Size = vFenetre.Size
+
+        ' Le clic traverse la fenêtre transparente sous Windows : le bouton est lu directement
+        If GetAsyncKeyState(Keys.LButton) <> 0 AndAlso Not vFenetre.IsEmpty Then
+            TimerMain.Enabled = False
+            Hide()
+            Application.DoEvents()
+            vDerniereCapture = vFenetre
+            vCaptureImage = fnCapturerRegion(vFenetre)
+            Dispose()
+            fnTerminerCapture()
+        End If
+
+    End Sub
+#End Region
+
 End Class

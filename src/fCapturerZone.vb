@@ -145,6 +145,15 @@ Public Class fCapturerZone
         If Not vBloquerY Then Shape1.Height = vTailleXY(1)
     End Sub
 
+    ' Capture : la partie de l'écran figé sous le cadre, bords compris comme L et H les comptent
+    Private Sub fCapturer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        TimerMain.Enabled = False
+        vDerniereCapture = New Rectangle(Shape1.Left, Shape1.Top, Shape1.Width + 1, Shape1.Height + 1)
+        vCaptureImage = vCaptureImage.Clone(New Rectangle(vDerniereCapture.X + vDecalageEcran, vDerniereCapture.Y + vDecalageEcran, vDerniereCapture.Width, vDerniereCapture.Height), System.Drawing.Imaging.PixelFormat.DontCare)
+        Me.Close()
+        Call fnTerminerCapture()
+    End Sub
+
     ' Loupe
     Private Sub Panel1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseEnter
         ' Left = 15 means the panel is in the top-left corner, so it moves to the opposite corner.

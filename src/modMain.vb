@@ -53,6 +53,36 @@ Module modMain
         fMain.TimerCapture.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' Runs the capture chosen in fnPreparerCapture once the main window is hidden. The modes that
+    ''' frame a part of the screen freeze it first in vCaptureImage and end in their own form.
+    ''' </summary>
+    Public Sub fnExecuterCapture()
+        Select Case vCaptureMode
+            Case 0 ' Répéter la dernière capture
+                vCaptureImage = fnCapturerRegion(vDerniereCapture)
+                fnTerminerCapture()
+            Case 1 ' Tout l'écran
+                vDerniereCapture = SystemInformation.VirtualScreen
+                vCaptureImage = fnCapturerRegion(vDerniereCapture)
+                fnTerminerCapture()
+            Case 2, 5, 7 ' Région, mesure, région envoyée par FTP
+                vCaptureImage = fnCapturerEcran()
+                fCapturer.vRealiserCapture = (vCaptureMode <> 5)
+                fCapturer.vModeCapturerFTP = (vCaptureMode = 7)
+                fCapturer.Show()
+            Case 3 ' Zone définie
+                vCaptureImage = fnCapturerEcran()
+                fCapturerZone.Show()
+            Case 4 ' Objet
+                fCapturerObjet.Show()
+            Case 6 ' Ecran partiel : sans la barre des tâches
+                vDerniereCapture = Screen.PrimaryScreen.WorkingArea
+                vCaptureImage = fnCapturerRegion(vDerniereCapture)
+                fnTerminerCapture()
+        End Select
+    End Sub
+
     Public Sub fnTerminerCapture()
         Dim vNomFichier As String = ""
 
@@ -79,7 +109,7 @@ Module modMain
             ' With Fichiers "Capture_[cc]", Images "PNG" and counter 7, the name is
             ' "Capture_7.png".
             Dim vFichier = fnFormatNomFichier(fnLireINI(vFichierConfig, "Config", "Fichiers")) & "." & LCase(fnLireINI(vFichierConfig, "Config", "Images"))
-            vNomFichier = vDossier & "\" & vFichier
+            vNomFichier = IO.Path.Combine(vDossier, vFichier)
             ' If the folder is missing nothing is written, yet the name still goes into the recent
             ' list.
             If IO.Directory.Exists(vDossier) Then
@@ -211,14 +241,14 @@ Module modMain
     End Function
 
     ''' <summary>
-    ''' Every call overwrites the same Plugins\Capture.png. On Error Resume Next covers only the
+    ''' Every call overwrites the same Plugins/Capture.png. On Error Resume Next covers only the
     ''' Shell call, so a failing Save still raises.
     ''' </summary>
     Public Sub fnEnvoyerVers(ByVal vfnPlugin As String, ByVal vfnImage As Image)
-        Dim vFichier As String = Application.StartupPath & "\Plugins\Capture.png"
+        Dim vFichier As String = IO.Path.Combine(Application.StartupPath, "Plugins", "Capture.png")
         vfnImage.Save(vFichier, System.Drawing.Imaging.ImageFormat.Png)
         On Error Resume Next
-        Shell("Plugins\" & vfnPlugin & " YOUR_PLUGIN_KEY")
+        Shell(IO.Path.Combine("Plugins", vfnPlugin) & " YOUR_PLUGIN_KEY")
     End Sub
 
     Public Sub fnRedimensionnerImage(ByVal vfnPictureBox As PictureBox, ByVal vfnLargeur As Long, ByVal vfnHauteur As Long)
@@ -250,7 +280,7 @@ Module modMain
         Next
         vObjHistorique.Items.Add(vfnFichier)
         ' Max 10
-        If vObjHistorique.Items.Count > 11 Then
+        If vObjHistorique.Items.Count > 10 Then
             vObjHistorique.Items.Remove(vObjHistorique.Items(0))
         End If
     End Sub

@@ -1,0 +1,4 @@
+' Astuces des fenêtres de capture de région et de zone (fCapturer, fCapturerZone)
+Public Class fAstuces1
+
+End Class
