@@ -70,17 +70,29 @@ Module modMain
                 vCaptureImage = fnCapturerEcran()
                 fCapturer.vRealiserCapture = (vCaptureMode <> 5)
                 fCapturer.vModeCapturerFTP = (vCaptureMode = 7)
-                fCapturer.Show()
+                fnAfficherPleinEcran(fCapturer)
             Case 3 ' Zone définie
                 vCaptureImage = fnCapturerEcran()
-                fCapturerZone.Show()
+                fnAfficherPleinEcran(fCapturerZone)
             Case 4 ' Objet
-                fCapturerObjet.Show()
+                fnAfficherPleinEcran(fCapturerObjet)
             Case 6 ' Ecran partiel : sans la barre des tâches
                 vDerniereCapture = Screen.PrimaryScreen.WorkingArea
                 vCaptureImage = fnCapturerRegion(vDerniereCapture)
                 fnTerminerCapture()
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' The capture forms cover the whole virtual screen, so form coordinates are screen
+    ''' coordinates. Their Maximized state needs a window manager to take effect, so the bounds are
+    ''' set here as well.
+    ''' </summary>
+    Private Sub fnAfficherPleinEcran(ByVal vfnFenetre As Form)
+        vfnFenetre.WindowState = FormWindowState.Normal
+        vfnFenetre.StartPosition = FormStartPosition.Manual
+        vfnFenetre.Bounds = SystemInformation.VirtualScreen
+        vfnFenetre.Show()
     End Sub
 
     Public Sub fnTerminerCapture()
