@@ -6,4 +6,4 @@ set -euo pipefail
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
 apt-get install -y -qq mono-runtime mono-devel libmono-system-windows-forms4.0-cil xvfb xdotool x11-apps xterm \
-  imagemagick gcc libx11-dev chromium cups printer-driver-cups-pdf python3-pyftpdlib trayer > /dev/null
+  imagemagick gcc libx11-dev libxres-dev libxi-dev chromium cups printer-driver-cups-pdf python3-pyftpdlib trayer > /dev/null

@@ -3,7 +3,7 @@
 # mise à jour, imprimante PDF) puis lance les tests.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-dpkg -s mono-devel xvfb chromium cups printer-driver-cups-pdf python3-pyftpdlib libx11-dev > /dev/null 2>&1 || bash scripts/installer.sh
+dpkg -s mono-devel xvfb chromium cups printer-driver-cups-pdf python3-pyftpdlib libx11-dev libxres-dev libxi-dev > /dev/null 2>&1 || bash scripts/installer.sh
 dotnet build tests/SnapExpress.Tests.vbproj
 bash scripts/imprimante.sh
 

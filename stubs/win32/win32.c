@@ -4,7 +4,9 @@
  * fichiers INI, état des touches et de la souris sur l'écran X, fenêtre sous un point et son
  * rectangle, ouverture d'un lien. */
 #include <X11/Xlib.h>
-#include <X11/Xatom.h>
+#include <X11/extensions/XInput2.h>
+#include <X11/extensions/XRes.h>
+#include <pthread.h>
 #include <X11/keysym.h>
 #include <ctype.h>
 #include <stdio.h>
@@ -156,17 +158,56 @@ static Display *ecran(void)
 
 typedef struct { int left, top, right, bottom; } RECT;
 
-/* Bit de poids fort mis tant que la touche ou le bouton est enfoncé */
+/* Appuis vus depuis le dernier appel, par code de touche X et par bouton : un fil écoute les
+ * événements bruts de XInput 2 sur tout l'écran */
+static volatile unsigned char touches_vues[256], boutons_vus[8];
+
+static void *ecouter(void *inutile)
+{
+    Display *d = XOpenDisplay(NULL);
+    int code, evenement, erreur, majeure = 2, mineure = 0;
+    unsigned char masque[XIMaskLen(XI_LASTEVENT)] = { 0 };
+    XIEventMask choix = { XIAllMasterDevices, sizeof masque, masque };
+    (void)inutile;
+    if (!d || !XQueryExtension(d, "XInputExtension", &code, &evenement, &erreur)
+        || XIQueryVersion(d, &majeure, &mineure) != Success) return NULL;
+    XISetMask(masque, XI_RawKeyPress);
+    XISetMask(masque, XI_RawButtonPress);
+    XISelectEvents(d, DefaultRootWindow(d), &choix, 1);
+    for (;;) {
+        XEvent e;
+        XNextEvent(d, &e);
+        if (e.xcookie.type == GenericEvent && e.xcookie.extension == code && XGetEventData(d, &e.xcookie)) {
+            XIRawEvent *brut = e.xcookie.data;
+            if (e.xcookie.evtype == XI_RawKeyPress) touches_vues[brut->detail & 255] = 1;
+            else boutons_vus[brut->detail & 7] = 1;
+            XFreeEventData(d, &e.xcookie);
+        }
+    }
+    return NULL;
+}
+
+static void lancer_ecoute(void)
+{
+    pthread_t fil;
+    pthread_create(&fil, NULL, ecouter, NULL);
+}
+
+/* Bit de poids fort mis tant que la touche ou le bouton est enfoncé, bit de poids faible s'il a
+ * été appuyé depuis le dernier appel, comme sous Windows */
 short GetAsyncKeyState(int vk)
 {
+    static pthread_once_t une_fois = PTHREAD_ONCE_INIT;
     Display *d = ecran();
     KeySym symbole = 0;
-    unsigned int masque = 0;
+    unsigned int masque = 0, bouton = 0;
+    short etat = 0;
     if (!d) return 0;
+    pthread_once(&une_fois, lancer_ecoute);
     switch (vk) {
-    case 0x01: masque = Button1Mask; break;
-    case 0x02: masque = Button3Mask; break;
-    case 0x04: masque = Button2Mask; break;
+    case 0x01: masque = Button1Mask; bouton = 1; break;
+    case 0x02: masque = Button3Mask; bouton = 3; break;
+    case 0x04: masque = Button2Mask; bouton = 2; break;
     case 0x1B: symbole = XK_Escape; break;
     case 0x2C: symbole = XK_Print; break;
     default:
@@ -176,33 +217,32 @@ short GetAsyncKeyState(int vk)
     if (masque) {
         Window racine, enfant;
         int rx, ry, x, y;
-        unsigned int etat = 0;
-        XQueryPointer(d, DefaultRootWindow(d), &racine, &enfant, &rx, &ry, &x, &y, &etat);
-        return (etat & masque) ? (short)0x8000 : 0;
-    }
-    if (symbole) {
+        unsigned int boutons = 0;
+        XQueryPointer(d, DefaultRootWindow(d), &racine, &enfant, &rx, &ry, &x, &y, &boutons);
+        if (boutons & masque) etat = (short)0x8000;
+        if (boutons_vus[bouton]) { etat |= 1; boutons_vus[bouton] = 0; }
+    } else if (symbole) {
         char touches[32];
         KeyCode code = XKeysymToKeycode(d, symbole);
         XQueryKeymap(d, touches);
-        if (code && (touches[code / 8] & (1 << (code % 8)))) return (short)0x8000;
+        if (code && (touches[code / 8] & (1 << (code % 8)))) etat = (short)0x8000;
+        if (code && touches_vues[code]) { etat |= 1; touches_vues[code] = 0; }
     }
-    return 0;
+    return etat;
 }
 
-/* Une fenêtre de ce processus (la fenêtre de capture d'objet, transparente sous Windows) */
+/* Une fenêtre de ce processus (la fenêtre de capture d'objet, transparente sous Windows) : le
+ * client X qui l'a créée est demandé à l'extension X-Resource */
 static int fenetre_du_programme(Display *d, Window w)
 {
-    Atom type;
-    int format;
-    unsigned long n, reste;
-    unsigned char *donnees = NULL;
+    XResClientIdSpec demande = { w, XRES_CLIENT_ID_PID_MASK };
+    XResClientIdValue *valeurs = NULL;
+    long n = 0, i;
     int resultat = 0;
-    Atom pid = XInternAtom(d, "_NET_WM_PID", True);
-    if (pid != None && XGetWindowProperty(d, w, pid, 0, 1, False, XA_CARDINAL, &type, &format,
-                                          &n, &reste, &donnees) == Success && donnees) {
-        if (n == 1) resultat = (*(unsigned long *)donnees == (unsigned long)getpid());
-        XFree(donnees);
-    }
+    if (XResQueryClientIds(d, 1, &demande, &n, &valeurs) != Success) return 0;
+    for (i = 0; i < n; i++)
+        if (XResGetClientPid(&valeurs[i]) == getpid()) resultat = 1;
+    XResClientIdsDestroy(n, valeurs);
     return resultat;
 }
 
