@@ -18,4 +18,4 @@ trap 'kill $XVFB $FTP $MAJ 2> /dev/null || true' EXIT
 sleep 2
 
 # Le programme joint le serveur de mise à jour par le mandataire http_proxy
-http_proxy=http://127.0.0.1:8109 no_proxy=127.0.0.1,localhost dotnet test tests/SnapExpress.Tests.vbproj --no-build
+http_proxy=http://127.0.0.1:8109 no_proxy=127.0.0.1,localhost timeout 1800 dotnet test tests/SnapExpress.Tests.vbproj --no-build --logger "console;verbosity=normal"

@@ -140,7 +140,7 @@ Partial Public Class fMain
         On Error Resume Next
         ' The relative path is resolved against the current working directory; if the program is
         ' missing, the error is skipped.
-        Shell(IO.Path.Combine("Plugins", "CoolPixBar.exe") & " -noupdate", AppWinStyle.NormalFocus)
+        Shell("""" & IO.Path.GetFullPath(IO.Path.Combine("Plugins", "CoolPixBar.exe")) & """ -noupdate", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click

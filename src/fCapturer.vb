@@ -199,6 +199,10 @@ Public Class fCapturer
     ''' </summary>
     Private Sub Panel1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.MouseEnter
 
+        ' The panel and the loupe inside it may both report the same entry; once the panel has
+        ' moved away, the second report finds the cursor off it and leaves it there.
+        If Not Panel1.Bounds.Contains(PointToClient(MousePosition)) Then Exit Sub
+
         If Panel1.Left = 15 Then
 
             Panel1.Left = SystemInformation.VirtualScreen.Width - Panel1.Width - 15

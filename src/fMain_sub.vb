@@ -89,11 +89,21 @@ Public Class fMain_sub
     End Sub
 
     ' Le type vient du ruban ; la zone d'image prend d'elle-même la taille de l'image tournée
-    ' (AutoSize), vfnLargeur et vfnHauteur n'y changent rien
+    ' (AutoSize), vfnLargeur et vfnHauteur n'y changent rien. Le quart de tour est fait par
+    ' RotateFlip, la symétrie horizontale des types 4 à 7 est dessinée à part : libgdiplus ignore
+    ' les symétries de RotateFlip
     Public Sub fnPivoter(ByVal vfnType As RotateFlipType, ByVal vfnLargeur As Integer, ByVal vfnHauteur As Integer)
         fnConserver()
         Dim vImage As New Bitmap(Picture1.Image)
-        vImage.RotateFlip(vfnType)
+        vImage.RotateFlip(vfnType And 3)
+        If vfnType >= 4 Then
+            Dim vMiroir As New Bitmap(vImage.Width, vImage.Height)
+            Using G As Graphics = Graphics.FromImage(vMiroir)
+                G.ScaleTransform(-1, 1)
+                G.DrawImage(vImage, -vImage.Width, 0, vImage.Width, vImage.Height)
+            End Using
+            vImage = vMiroir
+        End If
         Picture1.Image = vImage
         vSelection = Rectangle.Empty
     End Sub

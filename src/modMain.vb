@@ -260,7 +260,7 @@ Module modMain
         Dim vFichier As String = IO.Path.Combine(Application.StartupPath, "Plugins", "Capture.png")
         vfnImage.Save(vFichier, System.Drawing.Imaging.ImageFormat.Png)
         On Error Resume Next
-        Shell(IO.Path.Combine("Plugins", vfnPlugin) & " YOUR_PLUGIN_KEY")
+        Shell("""" & IO.Path.GetFullPath(IO.Path.Combine("Plugins", vfnPlugin)) & """ YOUR_PLUGIN_KEY")
     End Sub
 
     Public Sub fnRedimensionnerImage(ByVal vfnPictureBox As PictureBox, ByVal vfnLargeur As Long, ByVal vfnHauteur As Long)

@@ -24,8 +24,9 @@ Module modServeur
                 Loop
                 Dim vReponse As String = "A jour"
                 Dim vDemandee As Version = Nothing
-                Dim vPosition As Integer = InStr(vRequete, "vVersion=")
-                If vPosition > 0 AndAlso Version.TryParse(Split(Mid(vRequete, vPosition + 9), " ")(0).Split("&"c)(0), vDemandee) AndAlso vDemandee < vVersion Then
+                ' La version demandée : ses chiffres et ses points, sans suffixe (1.2.0-beta donne 1.2.0)
+                Dim vChiffres = Text.RegularExpressions.Regex.Match(vRequete, "vVersion=([0-9.]+)")
+                If vChiffres.Success AndAlso Version.TryParse(vChiffres.Groups(1).Value.TrimEnd("."c), vDemandee) AndAlso vDemandee < vVersion Then
                     vReponse = "###OUT OF DATE### " & vLien
                 End If
                 Dim vOctets = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Type: text/plain" & vbCrLf & "Content-Length: " & vReponse.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & vReponse)
