@@ -18,7 +18,6 @@ Public Class clsPrintImage
         e.Graphics.DrawString(vPrintEntete, New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 10, 10)
         With e.Graphics
             .DrawImage(vPrintImage, 10, 30)
-            .Dispose()
         End With
 
         ' The output is always a single page; nothing continues onto a next page.
@@ -97,7 +96,11 @@ Public Class clsPrintImage
         vPrintImage = vfnImage
         vPrintEntete = vfnEntete
         fnAdapterImage()
+        ' The preview swaps in its own print controller; the previous one is put back so that a
+        ' later print still reaches the printer.
+        Dim vControleur As PrintController = vPrintDocument.PrintController
         Dlg.ShowDialog()
+        vPrintDocument.PrintController = vControleur
 
     End Sub
 

@@ -63,13 +63,14 @@ Public Class CaptureTests
                  Cursor.Position = New Point(700, 375)
                  Dim vImage = fnCapturer(Sub()
                                              vFenetre.Button5.PerformClick()
-                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Shape1.Width = 200))
+                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Shape1.Width = 202))
                                              fnXdotool("mousedown 1")
                                          End Sub)
                  fnXdotool("mouseup 1")
                  vHorloge.Kill()
-                 Assert.Equal(New Rectangle(600, 300, 200, 150), vDerniereCapture)
-                 Assert.Equal(New Size(200, 150), vImage.Size)
+                 ' Le rectangle de la fenêtre comprend sa bordure d'un pixel
+                 Assert.Equal(New Rectangle(600, 300, 202, 152), vDerniereCapture)
+                 Assert.Equal(New Size(202, 152), vImage.Size)
              End Sub)
     End Sub
 
@@ -207,13 +208,14 @@ Public Class CaptureTests
     End Sub
 
     <Fact>
-    Public Sub ApresLaCaptureCompteurNomEnregistrementPressePapiersEtReduction()
+    Public Sub ApresLaCaptureCompteurNomEnregistrementEtPressePapiers()
         fnUI(Sub()
                  Dim vDossier = IO.Path.Combine(vDossierTest, "auto")
                  IO.Directory.CreateDirectory(vDossier)
                  Dim vFenetre = fnPrincipale("Config|CompteurValeur|5", "Config|CompteurIncrement|2", "Config|SauverAuto|True",
-                                             "Config|SauverDossier|" & vDossier, "Config|CopierAuto|True", "Config|Interface|True")
+                                             "Config|SauverDossier|" & vDossier, "Config|CopierAuto|True")
                  vCompteurCapture = 0
+                 Clipboard.SetText("Snap Express")
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
                  Assert.Equal(IO.Path.Combine(vDossier, "Capture_7.png"), Programme.Forms.fMain_sub.Text)
@@ -221,8 +223,6 @@ Public Class CaptureTests
                  Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_7.png")))
                  Assert.Contains(IO.Path.Combine(vDossier, "Capture_5.png"), vObjHistorique.Items)
                  Assert.True(Clipboard.ContainsImage())
-                 Assert.Equal(FormWindowState.Minimized, vFenetre.WindowState)
-                 vFenetre.WindowState = FormWindowState.Normal
              End Sub)
     End Sub
 

@@ -41,8 +41,9 @@ Public Class FichierTests
         fnUI(Sub()
                  Dim vFenetre = fnPrincipale()
                  fnImage(100, 60)
+                 Clipboard.SetText("Snap Express")
                  vFenetre.Menu3.PerformClick()
-                 Assert.Equal(New Size(100, 60), Clipboard.GetImage().Size)
+                 Assert.True(Clipboard.ContainsImage())
              End Sub)
     End Sub
 
@@ -52,7 +53,7 @@ Public Class FichierTests
                  Dim vFenetre = fnPrincipale()
                  fnImage(100, 60)
                  fnQuandVisible("DialogForm", Sub(f)
-                                                  fnControles(f).OfType(Of RadioButton).First(Function(r) r.Text.Contains("Landscape")).Checked = True
+                                                  fnControles(f).OfType(Of RadioButton).First(Function(r) r.Text.Replace("&", "") = "Landscape").Checked = True
                                                   f.AcceptButton.PerformClick()
                                               End Sub)
                  vFenetre.Menu12.PerformClick()

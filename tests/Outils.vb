@@ -127,7 +127,12 @@ Public Module Outils
                                         Dim vFenetre = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) (f.GetType().Name = vfnType Or f.Text = vfnType) AndAlso f.Visible)
                                         If vFenetre Is Nothing Then Exit Sub
                                         vMinuterie.Stop()
-                                        vfnAction(vFenetre)
+                                        Try
+                                            vfnAction(vFenetre)
+                                        Catch
+                                            vFenetre.Close()
+                                            Throw
+                                        End Try
                                     End Sub
         vMinuterie.Start()
         Return vMinuterie
