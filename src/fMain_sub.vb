@@ -47,6 +47,8 @@ Public Class fMain_sub
 
     Private Sub Picture1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Picture1.Paint
         If vSelection.IsEmpty Then Exit Sub
+        ' Tirets noirs sur blanc, visibles sur toute image
+        e.Graphics.DrawRectangle(Pens.White, vSelection)
         Using vStylo As New Pen(Color.Black) With {.DashStyle = Drawing2D.DashStyle.Dash}
             e.Graphics.DrawRectangle(vStylo, vSelection)
         End Using
