@@ -141,8 +141,7 @@ Public Class fCapturer
 
     ''' <summary>
     ''' The first click starts the frame at the cursor; the second takes the framed part of the
-    ''' frozen screen, both edge pixels included as the L and H labels count them. In measure
-    ''' mode the second click only ends the frame.
+    ''' frozen screen. In measure mode the second click only ends the frame.
     ''' </summary>
     Private Sub fCapturer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
@@ -160,8 +159,7 @@ Public Class fCapturer
         End If
 
         TimerMain.Enabled = False
-        vDerniereCapture = New Rectangle(Shape1.Left, Shape1.Top, Shape1.Width + 1, Shape1.Height + 1)
-        vCaptureImage = vCaptureImage.Clone(New Rectangle(vDerniereCapture.X + vDecalageEcran, vDerniereCapture.Y + vDecalageEcran, vDerniereCapture.Width, vDerniereCapture.Height), System.Drawing.Imaging.PixelFormat.DontCare)
+        fnCapturerCadre(New Rectangle(Shape1.Location, Shape1.Size))
         Me.Close()
         fnTerminerCapture()
         If vModeCapturerFTP Then fnEnvoyerFTP()

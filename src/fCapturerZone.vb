@@ -145,11 +145,10 @@ Public Class fCapturerZone
         If Not vBloquerY Then Shape1.Height = vTailleXY(1)
     End Sub
 
-    ' Capture : la partie de l'écran figé sous le cadre, bords compris comme L et H les comptent
+    ' Capture : la partie de l'écran figé sous le cadre
     Private Sub fCapturer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TimerMain.Enabled = False
-        vDerniereCapture = New Rectangle(Shape1.Left, Shape1.Top, Shape1.Width + 1, Shape1.Height + 1)
-        vCaptureImage = vCaptureImage.Clone(New Rectangle(vDerniereCapture.X + vDecalageEcran, vDerniereCapture.Y + vDecalageEcran, vDerniereCapture.Width, vDerniereCapture.Height), System.Drawing.Imaging.PixelFormat.DontCare)
+        Call fnCapturerCadre(New Rectangle(Shape1.Location, Shape1.Size))
         Me.Close()
         Call fnTerminerCapture()
     End Sub

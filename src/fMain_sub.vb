@@ -56,9 +56,10 @@ Public Class fMain_sub
 #End Region
 
 #Region "Annuler"
-    ' Garde l'image avant qu'un outil la change
+    ' Garde l'image avant qu'un outil la remplace : les outils dessinent toujours sur une copie,
+    ' jamais sur l'image affichée, qui peut donc être gardée telle quelle
     Public Sub fnConserver()
-        vAnnulations.Push(New Bitmap(Picture1.Image))
+        vAnnulations.Push(Picture1.Image)
         fMain.Button15.Enabled = True
     End Sub
 

@@ -34,6 +34,15 @@ Module modMain
     End Function
 
     ''' <summary>
+    ''' Takes the part of the frozen screen under a capture frame, both edge pixels included as the
+    ''' L and H labels count them, and keeps the frame as the last capture.
+    ''' </summary>
+    Public Sub fnCapturerCadre(ByVal vfnCadre As Rectangle)
+        vDerniereCapture = New Rectangle(vfnCadre.X, vfnCadre.Y, vfnCadre.Width + 1, vfnCadre.Height + 1)
+        vCaptureImage = vCaptureImage.Clone(New Rectangle(vDerniereCapture.X + vDecalageEcran, vDerniereCapture.Y + vDecalageEcran, vDerniereCapture.Width, vDerniereCapture.Height), Imaging.PixelFormat.DontCare)
+    End Sub
+
+    ''' <summary>
     ''' The tool windows are disposed and the main window hidden before the capture timer starts.
     ''' DoEvents lets the hide be processed first so the window is not in the shot. The keyboard
     ''' timer stays off until fnAnnulerCapture turns it back on.

@@ -144,13 +144,14 @@ Public Class EditionTests
                  Programme.Forms.fTexte.TextBox1.Text = "Snap"
                  vFenetre.Button14.PerformClick()
                  Assert.False(vFenetre.RibbonGroup5.Enabled)
-                 Dim vEcrits = Enumerable.Range(20, 70).Sum(Function(x) Enumerable.Range(10, 40).Count(Function(y) fnPixel(x, y) <> vBlanc))
+                 Dim fnEcrits = Function() Enumerable.Range(20, 70).Sum(Function(x) Enumerable.Range(10, 40).Count(Function(y) fnPixel(x, y) <> vBlanc))
+                 Dim vEcrits = fnEcrits()
                  Assert.True(vEcrits > 20)
                  vFenetre.Button21.PerformClick()
                  Programme.Forms.fTexte.TextBox1.Text = "Express"
                  vFenetre.Button29.PerformClick()
                  Assert.False(vFenetre.RibbonGroup5.Enabled)
-                 Assert.Equal(vEcrits, Enumerable.Range(20, 70).Sum(Function(x) Enumerable.Range(10, 40).Count(Function(y) fnPixel(x, y) <> vBlanc)))
+                 Assert.Equal(vEcrits, fnEcrits())
              End Sub)
     End Sub
 
