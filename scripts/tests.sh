@@ -8,7 +8,8 @@ dotnet build tests/SnapExpress.Tests.vbproj
 bash scripts/imprimante.sh
 
 export DISPLAY=:97 MONO_IOMAP=all FTP_DOSSIER=$(mktemp -d)
-pkill -f "Xvfb :97" || true
+# Un écran :97 resté d'une exécution précédente est arrêté, ou son verrou effacé
+if [ -f /tmp/.X97-lock ]; then kill "$(tr -d ' ' < /tmp/.X97-lock)" 2> /dev/null || true; sleep 1; fi
 rm -f /tmp/.X97-lock /tmp/.X11-unix/X97
 Xvfb :97 -screen 0 1280x800x24 > /dev/null 2>&1 &
 XVFB=$!
