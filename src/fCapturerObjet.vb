@@ -52,8 +52,10 @@ Partial Public Class fCapturerObjet
         Shape1.Location = PointToClient(vFenetre.Location)
         Shape1.Size = vFenetre.Size
 
-        ' Le clic traverse la fenêtre transparente sous Windows : le bouton est lu directement
-        If GetAsyncKeyState(Keys.LButton) <> 0 AndAlso Not vFenetre.IsEmpty Then
+        ' Le clic traverse la fenêtre transparente sous Windows : le bouton est lu directement. Le
+        ' premier passage oublie les clics faits avant le suivi (ruban, menu, astuces)
+        Static vSuiviCommence As Boolean
+        If GetAsyncKeyState(Keys.LButton) <> 0 AndAlso vSuiviCommence AndAlso Not vFenetre.IsEmpty Then
             TimerMain.Enabled = False
             Hide()
             Application.DoEvents()
@@ -62,6 +64,7 @@ Partial Public Class fCapturerObjet
             Dispose()
             fnTerminerCapture()
         End If
+        vSuiviCommence = True
 
     End Sub
 #End Region

@@ -134,7 +134,7 @@ Module modMain
             ' If the folder is missing nothing is written, yet the name still goes into the recent
             ' list.
             If IO.Directory.Exists(vDossier) Then
-                vCaptureImage.Save(vNomFichier)
+                vCaptureImage.Save(vNomFichier, fnFormatImage(IO.Path.GetExtension(vNomFichier)))
             End If
             Call fnFichierHistorique(vNomFichier)
         Else

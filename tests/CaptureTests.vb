@@ -12,7 +12,12 @@ Public Class CaptureTests
     Public Sub ToutLEcran()
         fnUI(Sub()
                  Dim vFenetre = fnPrincipale()
-                 Assert.Equal(SystemInformation.VirtualScreen.Size, fnCapturer(AddressOf vFenetre.Button2.PerformClick).Size)
+                 Cursor.Position = Point.Empty
+                 Using fnFenetreTemoin(New Rectangle(900, 500, 100, 80))
+                     Dim vImage As Bitmap = fnCapturer(AddressOf vFenetre.Button2.PerformClick)
+                     Assert.Equal(SystemInformation.VirtualScreen.Size, vImage.Size)
+                     Assert.Equal(vCouleurTemoin, vImage.GetPixel(950, 540))
+                 End Using
                  Assert.True(vFenetre.Button1.Enabled)
                  Assert.True(vFenetre.Visible)
              End Sub)
@@ -22,14 +27,18 @@ Public Class CaptureTests
     Public Sub UneRegionCadreeParDeuxClics()
         fnUI(Sub()
                  Dim vFenetre = fnPrincipale()
-                 Dim vImage = fnCapturer(Sub()
-                                             vFenetre.Button3.PerformClick()
-                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturer.Visible))
-                                             Dim vCapture = Programme.Forms.fCapturer
-                                             fnCliquer(vCapture, 100, 120)
-                                             fnCliquer(vCapture, 300, 270)
-                                         End Sub)
-                 Assert.Equal(New Size(201, 151), vImage.Size)
+                 Cursor.Position = Point.Empty
+                 Using fnFenetreTemoin(New Rectangle(200, 200, 50, 40))
+                     Dim vImage As Bitmap = fnCapturer(Sub()
+                                                           vFenetre.Button3.PerformClick()
+                                                           Assert.True(fnAttendre(Function() Programme.Forms.fCapturer.Visible))
+                                                           Dim vCapture = Programme.Forms.fCapturer
+                                                           fnCliquer(vCapture, 100, 120)
+                                                           fnCliquer(vCapture, 300, 270)
+                                                       End Sub)
+                     Assert.Equal(New Size(201, 151), vImage.Size)
+                     Assert.Equal(vCouleurTemoin, vImage.GetPixel(120, 100))
+                 End Using
                  Assert.Equal(New Rectangle(100, 120, 201, 151), vDerniereCapture)
              End Sub)
     End Sub
@@ -60,13 +69,15 @@ Public Class CaptureTests
                  Dim vFenetre = fnPrincipale()
                  Dim vHorloge = Process.Start("xclock", "-geometry 200x150+600+300")
                  fnAttendre(Function() False, 1)
-                 Cursor.Position = New Point(700, 375)
+                 ' Le clic sur le ruban qui lance la capture n'est pas celui qui la prend
+                 Dim vBouton = vFenetre.Button5.PointToScreen(New Point(vFenetre.Button5.Width \ 2, vFenetre.Button5.Height \ 2))
                  Dim vImage = fnCapturer(Sub()
-                                             vFenetre.Button5.PerformClick()
+                                             fnXdotool("mousemove " & vBouton.X & " " & vBouton.Y & " click 1")
+                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Visible))
+                                             fnXdotool("mousemove 700 375")
                                              Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Shape1.Width = 202))
-                                             fnXdotool("mousedown 1")
+                                             fnXdotool("click 1")
                                          End Sub)
-                 fnXdotool("mouseup 1")
                  vHorloge.Kill()
                  ' Le rectangle de la fenêtre comprend sa bordure d'un pixel
                  Assert.Equal(New Rectangle(600, 300, 202, 152), vDerniereCapture)
@@ -132,17 +143,20 @@ Public Class CaptureTests
              End Sub)
     End Sub
 
-    <Fact>
-    Public Sub UnePageInternetALaTailleDeLaSectionWeb()
+    ' L'adresse laissée telle que le champ l'offre ("http://") ne peut pas être chargée : page blanche
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub UnePageInternetALaTailleDeLaSectionWeb(ByVal vfnPage As Boolean)
         fnUI(Sub()
                  Dim vFenetre = fnPrincipale("WEB|Largeur|800", "WEB|Hauteur|600")
                  Dim vPage = IO.Path.Combine(vDossierTest, "page.html")
                  IO.File.WriteAllText(vPage, "<html><body style='margin:0;background:#fff'><div style='width:300px;height:200px;background:#c00'></div></body></html>")
                  vFenetre.Button9.PerformClick()
-                 Programme.Forms.fCapturerWeb.TextBox1.Text = New Uri(vPage).AbsoluteUri
+                 If vfnPage Then Programme.Forms.fCapturerWeb.TextBox1.Text = New Uri(vPage).AbsoluteUri
                  Dim vImage As Bitmap = fnCapturer(AddressOf Programme.Forms.fCapturerWeb.Button1.PerformClick)
                  Assert.Equal(New Size(800, 600), vImage.Size)
-                 Assert.Equal(Color.FromArgb(204, 0, 0), vImage.GetPixel(150, 100))
+                 Assert.Equal(If(vfnPage, Color.FromArgb(204, 0, 0), Color.FromArgb(255, 255, 255)), vImage.GetPixel(150, 100))
                  Assert.Equal(Color.FromArgb(255, 255, 255), vImage.GetPixel(400, 100))
              End Sub)
     End Sub
@@ -154,7 +168,7 @@ Public Class CaptureTests
                  Dim vJournal = IO.Path.Combine(fnDossierPlugins(), "plugins.log")
                  vFenetre.Button10.PerformClick()
                  Assert.True(fnAttendre(Function() IO.File.Exists(vJournal), 30))
-                 Process.Start("pkill", "-f Plugins/CoolPixBar").WaitForExit()
+                 fnTerminerPlugin("Plugins/CoolPixBar")
                  Assert.Equal("CoolPixBar.exe -noupdate", IO.File.ReadAllText(vJournal).Trim())
              End Sub)
     End Sub
@@ -213,15 +227,16 @@ Public Class CaptureTests
                  Dim vDossier = IO.Path.Combine(vDossierTest, "auto")
                  IO.Directory.CreateDirectory(vDossier)
                  Dim vFenetre = fnPrincipale("Config|CompteurValeur|5", "Config|CompteurIncrement|2", "Config|SauverAuto|True",
-                                             "Config|SauverDossier|" & vDossier, "Config|CopierAuto|True")
+                                             "Config|SauverDossier|" & vDossier, "Config|CopierAuto|True", "Config|Son|True", "Config|Images|JPG")
                  vCompteurCapture = 0
                  Clipboard.SetText("Snap Express")
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
-                 Assert.Equal(IO.Path.Combine(vDossier, "Capture_7.png"), Programme.Forms.fMain_sub.Text)
-                 Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_5.png")))
-                 Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_7.png")))
-                 Assert.Contains(IO.Path.Combine(vDossier, "Capture_5.png"), vObjHistorique.Items)
+                 Assert.Equal(IO.Path.Combine(vDossier, "Capture_7.jpg"), Programme.Forms.fMain_sub.Text)
+                 Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_5.jpg")))
+                 ' Le fichier est écrit au format du réglage Images
+                 Assert.Equal({&HFF, &HD8}, IO.File.ReadAllBytes(IO.Path.Combine(vDossier, "Capture_7.jpg")).Take(2).Select(Function(b) CInt(b)))
+                 Assert.Contains(IO.Path.Combine(vDossier, "Capture_5.jpg"), vObjHistorique.Items)
                  Assert.True(Clipboard.ContainsImage())
              End Sub)
     End Sub

@@ -82,7 +82,7 @@ Public Class FichierTests
                  Dim vJournal = IO.Path.Combine(vPlugins, "plugins.log")
                  vFenetre.Menu4.PerformClick()
                  Assert.True(fnAttendre(Function() IO.File.Exists(vJournal), 30))
-                 Process.Start("pkill", "-f Plugins/Email").WaitForExit()
+                 fnTerminerPlugin("Plugins/Email")
                  Assert.Equal("Email.exe YOUR_PLUGIN_KEY", IO.File.ReadAllText(vJournal).Trim())
                  Using vImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(IO.Path.Combine(vPlugins, "Capture.png"))))
                      Assert.Equal(New Size(100, 60), vImage.Size)

@@ -108,6 +108,30 @@ Public Module Outils
         Return vLien
     End Function
 
+    ' Termine le plugin que le programme a lancé : le processus enfant de celui des tests dont la
+    ' ligne de commande porte ce nom
+    Public Sub fnTerminerPlugin(ByVal vfnPlugin As String)
+        Dim vParent As String = Process.GetCurrentProcess().Id.ToString()
+        For Each vDossier In IO.Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(IO.Path.GetFileName(d)))
+            Try
+                Dim vStat As String = IO.File.ReadAllText(vDossier & "/stat")
+                If vStat.Substring(vStat.LastIndexOf(")") + 2).Split(" "c)(1) = vParent AndAlso IO.File.ReadAllText(vDossier & "/cmdline").Contains(vfnPlugin) Then
+                    Process.GetProcessById(CInt(IO.Path.GetFileName(vDossier))).Kill()
+                End If
+            Catch vEx As IO.IOException ' processus terminé entre-temps
+            End Try
+        Next
+    End Sub
+
+    ' Une fenêtre de couleur connue à cet endroit de l'écran, que les captures doivent montrer
+    Public ReadOnly vCouleurTemoin As Color = Color.FromArgb(0, 128, 255)
+    Public Function fnFenetreTemoin(ByVal vfnZone As Rectangle) As Form
+        Dim vTemoin As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = vfnZone, .BackColor = vCouleurTemoin}
+        vTemoin.Show()
+        fnAttendre(Function() False, 0.3)
+        Return vTemoin
+    End Function
+
     ' Touches et boutons réels de l'écran X
     Public Sub fnXdotool(ByVal vfnArguments As String)
         Process.Start(New ProcessStartInfo("xdotool", vfnArguments) With {.UseShellExecute = False}).WaitForExit()

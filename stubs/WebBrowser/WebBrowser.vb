@@ -26,13 +26,17 @@ Public Class WebBrowser
     End Property
 
     Public Sub Navigate(ByVal vfnAdresse As String)
-        vAdresse = New Uri(vfnAdresse)
         vDossier = IO.Path.Combine(IO.Path.GetTempPath(), "webbrowser-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(vDossier)
+        vEtat = WebBrowserReadyState.Loading
+        ' Une adresse qui ne peut pas être chargée donne une page d'erreur, comme le contrôle
+        If Not Uri.TryCreate(vfnAdresse, UriKind.Absolute, vAdresse) Then
+            _DocumentText = "<html><body><div id=""errorCodeAlign"">La page ne peut pas être affichée</div></body></html>"
+            Exit Sub
+        End If
         Dim vArguments As String = "--headless --no-sandbox --disable-gpu --disable-quic --no-first-run --disable-background-networking --disable-component-update --disable-sync --hide-scrollbars" &
             " --user-data-dir=""" & vDossier & """ --window-size=" & vTailleFenetre.Width & "," & vTailleFenetre.Height &
             " --screenshot=""" & IO.Path.Combine(vDossier, "page.png") & """ """ & vAdresse.AbsoluteUri & """"
-        vEtat = WebBrowserReadyState.Loading
         Try
             vProcessus = Process.Start(New ProcessStartInfo("chromium", vArguments) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
             vProcessus.StandardError.ReadToEndAsync()
