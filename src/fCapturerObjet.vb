@@ -59,6 +59,8 @@ Partial Public Class fCapturerObjet
             TimerMain.Enabled = False
             Hide()
             Application.DoEvents()
+            ' Les fenêtres découvertes ont le temps de se redessiner avant la copie de l'écran
+            Threading.Thread.Sleep(100)
             vDerniereCapture = vFenetre
             vCaptureImage = fnCapturerRegion(vFenetre)
             Dispose()

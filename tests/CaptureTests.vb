@@ -71,17 +71,19 @@ Public Class CaptureTests
                  fnAttendre(Function() False, 1)
                  ' Le clic sur le ruban qui lance la capture n'est pas celui qui la prend
                  Dim vBouton = vFenetre.Button5.PointToScreen(New Point(vFenetre.Button5.Width \ 2, vFenetre.Button5.Height \ 2))
-                 Dim vImage = fnCapturer(Sub()
-                                             fnXdotool("mousemove " & vBouton.X & " " & vBouton.Y & " click 1")
-                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Visible))
-                                             fnXdotool("mousemove 700 375")
-                                             Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Shape1.Width = 202))
-                                             fnXdotool("click 1")
-                                         End Sub)
+                 Dim vImage As Bitmap = fnCapturer(Sub()
+                                                       fnXdotool("mousemove " & vBouton.X & " " & vBouton.Y & " click 1")
+                                                       Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Visible))
+                                                       fnXdotool("mousemove 700 375")
+                                                       Assert.True(fnAttendre(Function() Programme.Forms.fCapturerObjet.Shape1.Width = 202))
+                                                       fnXdotool("click 1")
+                                                   End Sub)
                  vHorloge.Kill()
                  ' Le rectangle de la fenêtre comprend sa bordure d'un pixel
                  Assert.Equal(New Rectangle(600, 300, 202, 152), vDerniereCapture)
                  Assert.Equal(New Size(202, 152), vImage.Size)
+                 ' Le fond de l'horloge, pas la fenêtre de capture
+                 Assert.Equal(Color.FromArgb(255, 255, 255), vImage.GetPixel(30, 30))
              End Sub)
     End Sub
 
