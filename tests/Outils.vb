@@ -118,7 +118,7 @@ Public Module Outils
                 If vStat.Substring(vStat.LastIndexOf(")") + 2).Split(" "c)(1) = vParent AndAlso IO.File.ReadAllText(vDossier & "/cmdline").Contains(vfnPlugin) Then
                     Process.GetProcessById(CInt(IO.Path.GetFileName(vDossier))).Kill()
                 End If
-            Catch vEx As IO.IOException ' processus terminé entre-temps
+            Catch ' processus terminé entre-temps
             End Try
         Next
     End Sub
