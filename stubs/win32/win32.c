@@ -231,18 +231,24 @@ short GetAsyncKeyState(int vk)
     return etat;
 }
 
-/* Une fenêtre de ce processus (la fenêtre de capture d'objet, transparente sous Windows) : le
- * client X qui l'a créée est demandé à l'extension X-Resource */
+/* Une fenêtre de ce processus (la fenêtre de capture d'objet, transparente sous Windows), ou le
+ * cadre qu'un gestionnaire de fenêtres a mis autour : le client X qui a créé la fenêtre ou l'une
+ * de celles qu'elle contient est demandé à l'extension X-Resource */
 static int fenetre_du_programme(Display *d, Window w)
 {
     XResClientIdSpec demande = { w, XRES_CLIENT_ID_PID_MASK };
     XResClientIdValue *valeurs = NULL;
+    Window racine, parent, *enfants = NULL;
     long n = 0, i;
+    unsigned int m = 0, j;
     int resultat = 0;
     if (XResQueryClientIds(d, 1, &demande, &n, &valeurs) != Success) return 0;
     for (i = 0; i < n; i++)
         if (XResGetClientPid(&valeurs[i]) == getpid()) resultat = 1;
     XResClientIdsDestroy(n, valeurs);
+    if (!resultat && XQueryTree(d, w, &racine, &parent, &enfants, &m))
+        for (j = 0; j < m && !resultat; j++) resultat = fenetre_du_programme(d, enfants[j]);
+    if (enfants) XFree(enfants);
     return resultat;
 }
 
