@@ -7,9 +7,8 @@ Partial Public Class fMain
     Private Sub Menu1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu1.Click
         'Déclarations des variables
         Dim objFichier As New OpenFileDialog
-        ' From here on, any error is skipped and the next line still runs, so a failed load does
-        ' not stop the steps that follow.
-        On Error Resume Next
+        ' A file that cannot be read is reported; it goes into the history only once loaded.
+        On Error GoTo ErreurOuverture
         'Dialog Max pour les fichiers PNG
         With objFichier
             ' FileName is cleared first so that a cancelled dialog leaves it empty and the check
@@ -21,17 +20,20 @@ Partial Public Class fMain
             ' The result of ShowDialog is not read; an empty FileName is the only sign of a
             ' cancel.
             If Len(.FileName) = 0 Then Exit Sub
-            fnFichierHistorique(.FileName)
             ' The current image window is disposed before it is given the new title, parent and
             ' image.
             fMain_sub.Dispose()
             fMain_sub.Text = .FileName
             fMain_sub.MdiParent = Me 'Afficher dans cette fenetre
             fMain_sub.fnOuvrirImage(.FileName)
+            fnFichierHistorique(.FileName)
             fMain_sub.Show()
             ' AutoScroll lets the panel scroll when the image is larger than the window.
             fMain_sub.Panel1.AutoScroll = True
         End With
+        Exit Sub
+ErreurOuverture:
+        MessageBox.Show("L'image n'a pas pu être ouverte :" & vbLf & Err.Description, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
 
@@ -53,14 +55,18 @@ Partial Public Class fMain
     End Sub
 
     Private Sub SaveFileDialog1_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
-        ' Errors are skipped here, so if the save fails the name is still added to the history and
-        ' still set as the title.
-        On Error Resume Next
-        fnFichierHistorique(SaveFileDialog1.FileName)
+        ' If the save fails, the user is told and the dialog stays open; the name goes into the
+        ' history and the title only once the file is written.
+        On Error GoTo ErreurEnregistrement
         ' The format comes from the extension of the typed name, not from the filter entry the
         ' user picked.
         fMain_sub.Picture1.Image.Save(SaveFileDialog1.FileName, fnFormatImage(Path.GetExtension(SaveFileDialog1.FileName)))
+        fnFichierHistorique(SaveFileDialog1.FileName)
         fMain_sub.Text = SaveFileDialog1.FileName
+        Exit Sub
+ErreurEnregistrement:
+        MessageBox.Show("L'image n'a pas pu être enregistrée :" & vbLf & Err.Description, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        e.Cancel = True
     End Sub
 
     Private Sub Menu3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu3.Click

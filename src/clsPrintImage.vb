@@ -15,7 +15,9 @@ Public Class clsPrintImage
     End Sub
 
     Private Sub vPrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        e.Graphics.DrawString(vPrintEntete, New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, 10, 10)
+        Dim vPolice As New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+        e.Graphics.DrawString(vPrintEntete, vPolice, Brushes.Black, 10, 10)
+        vPolice.Dispose()
         With e.Graphics
             .DrawImage(vPrintImage, 10, 30)
         End With
@@ -30,13 +32,14 @@ Public Class clsPrintImage
         'ne recharge  pas l'image "inutile" si elle ne depasse pas le format
         If vPrintImage.Width < fnTailleDocument.X And vPrintImage.Height < fnTailleDocument.Y Then Exit Sub
 
-        Dim vHauteur As Object
+        Dim vEchelle As Double
 
-        ' The height keeps the aspect ratio at the area's width. For example, width 765 and a
-        ' 1000x500 image give 382.5, which CInt rounds to 382.
-        vHauteur = fnTailleDocument.X * vPrintImage.Height / vPrintImage.Width
+        ' The aspect ratio is kept at the smaller of the two scales, so the image fits both the
+        ' width and the height of the area. For example, 765x990 and a 1000x500 image give 0.765,
+        ' so 765x382 (CInt rounds 382.5 to even); a 100x2000 image gives 0.495, so 50x990.
+        vEchelle = Math.Min(fnTailleDocument.X / vPrintImage.Width, fnTailleDocument.Y / vPrintImage.Height)
         Dim icb As New IntPtr ' initialisation vide exigée
-        Dim img As Image = vPrintImage.GetThumbnailImage(CInt(fnTailleDocument.X), CInt(vHauteur), Nothing, icb)
+        Dim img As Image = vPrintImage.GetThumbnailImage(CInt(vPrintImage.Width * vEchelle), CInt(vPrintImage.Height * vEchelle), Nothing, icb)
         vPrintImage = img
 
     End Sub
@@ -58,15 +61,15 @@ Public Class clsPrintImage
         Dim Dlg As New PageSetupDialog
         Dim vPage As New PageSettings
         Dlg.PageSettings = vPage
-        Dlg.ShowDialog()
-        vPrintDocument.DefaultPageSettings = vPage
+        If Dlg.ShowDialog() = DialogResult.OK Then vPrintDocument.DefaultPageSettings = vPage
 
     End Sub
 
 
     Public Sub fnImprimerImage(ByVal vfnImage As Bitmap, ByVal vfnEntete As String)
         'imprime une image à la fenetre active
-        On Error Resume Next
+        ' A failure (no printer, no image) is reported to the user.
+        On Error GoTo ErreurImpression
 
         Dim vDialogue As New PrintDialog
 
@@ -80,13 +83,16 @@ Public Class clsPrintImage
             fnAdapterImage()
             vPrintDocument.Print()
         End If
+        Exit Sub
+ErreurImpression:
+        MessageBox.Show("L'impression a échoué :" & vbLf & Err.Description, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
 
 
     Public Sub fnApercu(ByVal vfnImage As Bitmap, _
                         ByVal vfnEntete As String)
-        On Error Resume Next
+        On Error GoTo ErreurApercu
         Dim Dlg As New PrintPreviewDialog
 
 
@@ -101,6 +107,10 @@ Public Class clsPrintImage
         Dim vControleur As PrintController = vPrintDocument.PrintController
         Dlg.ShowDialog()
         vPrintDocument.PrintController = vControleur
+        Dlg.Dispose()
+        Exit Sub
+ErreurApercu:
+        MessageBox.Show("L'aperçu a échoué :" & vbLf & Err.Description, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
     End Sub
 

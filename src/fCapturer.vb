@@ -30,7 +30,7 @@ Public Class fCapturer
 
     Private Sub fCapturer_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
-        If fnLireINI(vFichierConfig, "Config", "Astuces") Then
+        If fnLireINI(vFichierConfig, "Config", "Astuces") <> "False" Then
 
             fAstuces1.ShowDialog()
             fAstuces1.Dispose()
@@ -40,7 +40,7 @@ Public Class fCapturer
         ' Started only after the modal tips dialog closes, so keys pressed there are not polled.
         TimerMain.Enabled = True
         Shape1.BorderColor = fnCouleurReperes((fnLireINI(vFichierConfig, "Config", "Couleur")))
-        Panel1.Visible = (fnLireINI(vFichierConfig, "Config", "Loupe"))
+        Panel1.Visible = (fnLireINI(vFichierConfig, "Config", "Loupe") <> "False")
 
     End Sub
 
@@ -56,7 +56,9 @@ Public Class fCapturer
 
         End If
 
-        If GetAsyncKeyState(Keys.X) Then
+        ' Bit de poids faible : un appui depuis le dernier appel, donc une bascule par appui même si la
+        ' touche reste enfoncée
+        If GetAsyncKeyState(Keys.X) And 1 Then
 
             If vBloquerX Then
                 vBloquerX = False
@@ -66,7 +68,7 @@ Public Class fCapturer
 
         End If
 
-        If GetAsyncKeyState(Keys.Y) Then
+        If GetAsyncKeyState(Keys.Y) And 1 Then
 
             If vBloquerY Then
                 vBloquerY = False
@@ -87,20 +89,26 @@ Public Class fCapturer
         ' The 28 x 28 area centred on the cursor is stretched into the 160 px loupe. It reaches 14
         ' px past the cursor, so Clone fails unless vCaptureImage extends that far beyond the
         ' screen.
+        ' The previous loupe image, its pen and its Graphics are freed once replaced or used.
+        Dim vAncienne As Image = objLoupe.Image
         objLoupe.Image = vCaptureImage.Clone(New Rectangle(vPositionXY(0) - 14, vPositionXY(1) - 14, 28, 28), System.Drawing.Imaging.PixelFormat.DontCare)
+        If vAncienne IsNot Nothing Then vAncienne.Dispose()
 
         Dim G As Graphics = Graphics.FromImage(objLoupe.Image)
-        G.DrawLine(New Pen(Shape1.BorderColor), 14, 0, 14, objLoupe.Height)
-        G.DrawLine(New Pen(Shape1.BorderColor), 0, 14, objLoupe.Width, 14)
+        Dim vCrayon As New Pen(Shape1.BorderColor)
+        G.DrawLine(vCrayon, 14, 0, 14, objLoupe.Height)
+        G.DrawLine(vCrayon, 0, 14, objLoupe.Width, 14)
+        vCrayon.Dispose()
+        G.Dispose()
 
         Label1.Text = "X : " & vPositionXY(0) - vDecalageEcran
         Label2.Text = "Y : " & vPositionXY(1) - vDecalageEcran
 
         If Shape1.Visible Then
 
-            ' The +1 counts both edge pixels: start 10, cursor 19 gives 10.
-            Label3.Text = "L : " & Math.Abs((vPositionXY(0) - vDecalageEcran) - vPositionXY(2) + 1)
-            Label4.Text = "H : " & Math.Abs((vPositionXY(1) - vDecalageEcran) - vPositionXY(3) + 1)
+            ' The +1 counts both edge pixels, in either direction: start 10, cursor 19 or 1 gives 10.
+            Label3.Text = "L : " & Math.Abs((vPositionXY(0) - vDecalageEcran) - vPositionXY(2)) + 1
+            Label4.Text = "H : " & Math.Abs((vPositionXY(1) - vDecalageEcran) - vPositionXY(3)) + 1
 
             fnRectangleSelection()
 

@@ -23,7 +23,7 @@ Partial Public Class fCapturerObjet
     Private Sub fCapturerObjet_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' CBool throws if the "Astuces" value is not a boolean string.
-        If CBool(fnLireINI(vFichierConfig, "Config", "Astuces")) Then
+        If fnLireINI(vFichierConfig, "Config", "Astuces") <> "False" Then
             ' This call is modal, so tracking starts only after the tips dialog closes.
             fAstuces2.ShowDialog()
             ' A form shown with ShowDialog is not disposed when it closes, so it is released here.

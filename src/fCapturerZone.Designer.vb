@@ -8,6 +8,8 @@ Partial Class fCapturerZone
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
+            ' L'écran figé copié au chargement
+            If BackgroundImage IsNot Nothing Then BackgroundImage.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -18,7 +18,7 @@ Public Class fCapturerZone
 
     Private Sub fCapturerZone_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Affichage des astuces
-        If CBool(fnLireINI(vFichierConfig, "Config", "Astuces")) Then
+        If fnLireINI(vFichierConfig, "Config", "Astuces") <> "False" Then
             fAstuces1.ShowDialog()
             fAstuces1.Dispose()
         End If
@@ -32,7 +32,7 @@ Public Class fCapturerZone
         Shape1.Width = CInt(fnLireINI(vFichierConfig, "Zone", "X2"))
         Shape1.Height = CInt(fnLireINI(vFichierConfig, "Zone", "Y2"))
         Shape1.Visible = True
-        Panel1.Visible = CBool(fnLireINI(vFichierConfig, "Config", "Loupe"))
+        Panel1.Visible = (fnLireINI(vFichierConfig, "Config", "Loupe") <> "False")
     End Sub
 
     Private Sub TimerMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMain.Tick
@@ -43,7 +43,9 @@ Public Class fCapturerZone
             Exit Sub
         End If
 
-        If GetAsyncKeyState(Keys.X) Then
+        ' Bit de poids faible : un appui depuis le dernier appel, donc une bascule par appui même si la
+        ' touche reste enfoncée
+        If GetAsyncKeyState(Keys.X) And 1 Then
             If vBloquerX = True Then
                 vBloquerX = False
             Else
@@ -51,7 +53,7 @@ Public Class fCapturerZone
             End If
         End If
 
-        If GetAsyncKeyState(Keys.Y) Then
+        If GetAsyncKeyState(Keys.Y) And 1 Then
             If vBloquerY = True Then
                 vBloquerY = False
             Else

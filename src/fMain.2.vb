@@ -38,10 +38,11 @@ Partial Public Class fMain
     End Sub
 
     Private Sub fMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing only hides the window and the tool keeps running in the tray. The first tray
-        ' entry or a double-click on the icon shows it again.
-        e.Cancel = True
-        Me.Hide()
+        ' Closing by the user only hides the window and the tool keeps running in the tray. The
+        ' first tray entry or a double-click on the icon shows it again. Any other closing (session
+        ' end, application exit) goes through.
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing)
+        If e.Cancel Then Me.Hide()
 
     End Sub
 

@@ -17,7 +17,7 @@ Public Class fRegleV
 
     Private Sub fRegleV_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Affiche les astuces au lancement
-        If fnLireINI(vFichierConfig, "Config", "Astuces") Then
+        If fnLireINI(vFichierConfig, "Config", "Astuces") <> "False" Then
             fAstuces3.ShowDialog()
             fAstuces3.Dispose()
         End If

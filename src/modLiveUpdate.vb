@@ -34,8 +34,9 @@ Module modLiveUpdate
         IO.File.Delete(vLiveUpdateDossier & "LiveUpdate-" & vfnLogID)
 
         Dim vCheminFichierTemp As String = IO.Path.GetTempFileName
-        ' No progress UI, a 30000 ms (30 s) timeout, and the temp file is overwritten.
-        My.Computer.Network.DownloadFile("http://www.galrimex.com/live_update.php?vID=" & vfnLogID & "&vVersion=" & Application.ProductVersion, vCheminFichierTemp, Nothing, Nothing, False, 30000, True, FileIO.UICancelOption.ThrowException)
+        ' No progress UI, a 30000 ms (30 s) timeout, and the temp file is overwritten. The reply
+        ' comes over https, so the link in it is the server's own.
+        My.Computer.Network.DownloadFile("https://www.galrimex.com/live_update.php?vID=" & vfnLogID & "&vVersion=" & Application.ProductVersion, vCheminFichierTemp, Nothing, Nothing, False, 30000, True, FileIO.UICancelOption.ThrowException)
         Dim vLiveUpdate = fnLiveUpdate(vCheminFichierTemp)
 
         ' The reply is a 17-character marker followed by the download link.

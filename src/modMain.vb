@@ -8,7 +8,7 @@ Module modMain
     Public vCaptureMode As Integer = 0
     Public vCaptureImage As Bitmap
     Public vDerniereCapture As Rectangle
-    Public vCompteurCapture As Long
+    Public vCompteurCapture As Long = -1
     Public vDecalageEcran As Integer = 150
 
     ''' <summary>
@@ -116,10 +116,10 @@ Module modMain
             My.Computer.Audio.Play(My.Resources.Capture, AudioPlayMode.Background)
         End If
 
-        ' A counter of 0 counts as not started and is loaded from CompteurValeur. Later captures
-        ' add CompteurIncrement, so start 5 and step 2 give 5, 7, 9. An empty or non-numeric value
-        ' fails the conversion to Long.
-        If vCompteurCapture = 0 Then
+        ' A counter of -1 counts as not started and is loaded from CompteurValeur (0 or more).
+        ' Later captures add CompteurIncrement, so start 5 and step 2 give 5, 7, 9. An empty or
+        ' non-numeric value fails the conversion to Long.
+        If vCompteurCapture = -1 Then
             vCompteurCapture = fnLireINI(vFichierConfig, "Config", "CompteurValeur")
         Else
             vCompteurCapture = vCompteurCapture + fnLireINI(vFichierConfig, "Config", "CompteurIncrement")
@@ -276,6 +276,7 @@ Module modMain
         Dim vBitmap As Bitmap = New Bitmap(vfnPictureBox.Image)
         Dim lpImage As IntPtr
         Dim vImage As Image = vBitmap.GetThumbnailImage(vfnLargeur, vfnHauteur, Nothing, lpImage)
+        vBitmap.Dispose()
         vfnPictureBox.Image = vImage
     End Sub
 

@@ -34,6 +34,13 @@ Public Class CaptureTests
                                                            Assert.True(fnAttendre(Function() Programme.Forms.fCapturer.Visible))
                                                            Dim vCapture = Programme.Forms.fCapturer
                                                            fnCliquer(vCapture, 100, 120)
+                                                           ' Y tenue plusieurs tours : bloquée une fois ; un appui la débloque
+                                                           fnXdotool("keydown y")
+                                                           Assert.True(fnAttendre(Function() vCapture.Label2.ForeColor = Color.LightGray))
+                                                           Assert.False(fnAttendre(Function() vCapture.Label2.ForeColor <> Color.LightGray, 0.5))
+                                                           fnXdotool("keyup y")
+                                                           fnXdotool("key y")
+                                                           Assert.True(fnAttendre(Function() vCapture.Label2.ForeColor = Color.Black))
                                                            fnCliquer(vCapture, 300, 270)
                                                        End Sub)
                      Assert.Equal(New Size(201, 151), vImage.Size)
@@ -51,14 +58,20 @@ Public Class CaptureTests
                                              vFenetre.Button4.PerformClick()
                                              Assert.True(fnAttendre(Function() Programme.Forms.fCapturerZone.objDeplacer.Visible))
                                              Dim vZone = Programme.Forms.fCapturerZone
+                                             ' X tenue plusieurs tours de minuterie : l'axe X est bloqué une fois
+                                             fnXdotool("keydown x")
+                                             Assert.True(fnAttendre(Function() vZone.Label1.ForeColor = Color.LightGray))
+                                             Assert.False(fnAttendre(Function() vZone.Label1.ForeColor <> Color.LightGray, 0.5))
+                                             fnXdotool("keyup x")
                                              Cursor.Position = New Point(300, 250)
                                              fnAppeler(vZone.objDeplacer, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                                              Cursor.Position = New Point(350, 280)
-                                             Assert.True(fnAttendre(Function() vZone.Shape1.Left = 150))
+                                             Assert.True(fnAttendre(Function() vZone.Shape1.Top = 130))
+                                             Assert.Equal(100, vZone.Shape1.Left)
                                              fnAppeler(vZone.objDeplacer, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                                              fnAppeler(vZone, "OnClick", EventArgs.Empty)
                                          End Sub)
-                 Assert.Equal(New Rectangle(150, 130, 401, 301), vDerniereCapture)
+                 Assert.Equal(New Rectangle(100, 130, 401, 301), vDerniereCapture)
                  Assert.Equal(New Size(401, 301), vImage.Size)
              End Sub)
     End Sub
@@ -175,13 +188,21 @@ Public Class CaptureTests
              End Sub)
     End Sub
 
+    ' Une clé Astuces vide (ou absente) montre les astuces
     <Theory>
-    <InlineData(12)>
-    <InlineData(13)>
-    Public Sub LaRegleSuitLePointeurEtEchapLaFerme(ByVal vfnBouton As Integer)
+    <InlineData(12, "False")>
+    <InlineData(13, "")>
+    Public Sub LaRegleSuitLePointeurEtEchapLaFerme(ByVal vfnBouton As Integer, ByVal vfnAstuces As String)
         fnUI(Sub()
-                 Dim vFenetre = fnPrincipale()
+                 Dim vFenetre = fnPrincipale("Config|Astuces|" & vfnAstuces)
+                 Dim vAstuces As Boolean = False
+                 Dim vMinuterie = fnQuandVisible("fAstuces3", Sub(f)
+                                                                  vAstuces = True
+                                                                  f.Close()
+                                                              End Sub)
                  fnAppeler(vFenetre, "Button" & vfnBouton & "_Click", vFenetre, EventArgs.Empty)
+                 vMinuterie.Dispose()
+                 Assert.Equal(vfnAstuces = "", vAstuces)
                  Dim vRegle As Form = If(vfnBouton = 12, CType(Programme.Forms.fRegleH, Form), Programme.Forms.fRegleV)
                  Assert.True(fnAttendre(Function() vRegle.Visible))
                  Cursor.Position = New Point(vRegle.Left + 40, vRegle.Top + 60)
@@ -228,17 +249,18 @@ Public Class CaptureTests
         fnUI(Sub()
                  Dim vDossier = IO.Path.Combine(vDossierTest, "auto")
                  IO.Directory.CreateDirectory(vDossier)
-                 Dim vFenetre = fnPrincipale("Config|CompteurValeur|5", "Config|CompteurIncrement|2", "Config|SauverAuto|True",
+                 Dim vFenetre = fnPrincipale("Config|CompteurValeur|0", "Config|CompteurIncrement|2", "Config|SauverAuto|True",
                                              "Config|SauverDossier|" & vDossier, "Config|CopierAuto|True", "Config|Son|True", "Config|Images|JPG")
-                 vCompteurCapture = 0
+                 vCompteurCapture = -1
                  Clipboard.SetText("Snap Express")
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
                  fnCapturer(AddressOf vFenetre.Button6.PerformClick)
-                 Assert.Equal(IO.Path.Combine(vDossier, "Capture_7.jpg"), Programme.Forms.fMain_sub.Text)
-                 Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_5.jpg")))
+                 ' Un départ à 0 avance aussi
+                 Assert.Equal(IO.Path.Combine(vDossier, "Capture_2.jpg"), Programme.Forms.fMain_sub.Text)
+                 Assert.True(IO.File.Exists(IO.Path.Combine(vDossier, "Capture_0.jpg")))
                  ' Le fichier est écrit au format du réglage Images
-                 Assert.Equal({&HFF, &HD8}, IO.File.ReadAllBytes(IO.Path.Combine(vDossier, "Capture_7.jpg")).Take(2).Select(Function(b) CInt(b)))
-                 Assert.Contains(IO.Path.Combine(vDossier, "Capture_5.jpg"), vObjHistorique.Items)
+                 Assert.Equal({&HFF, &HD8}, IO.File.ReadAllBytes(IO.Path.Combine(vDossier, "Capture_2.jpg")).Take(2).Select(Function(b) CInt(b)))
+                 Assert.Contains(IO.Path.Combine(vDossier, "Capture_0.jpg"), vObjHistorique.Items)
                  Assert.True(Clipboard.ContainsImage())
              End Sub)
     End Sub

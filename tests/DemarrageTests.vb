@@ -27,6 +27,10 @@ Public Class DemarrageTests
                  vFenetre.MenuNotifyIcon1.Items(0).PerformClick()
                  Assert.True(vFenetre.Visible)
                  Assert.Equal("Quitter le programme", vFenetre.MenuNotifyIcon1.Items(13).Text)
+                 ' Une fin de session n'est pas retenue
+                 Dim vFin As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+                 fnAppeler(vFenetre, "OnFormClosing", vFin)
+                 Assert.False(vFin.Cancel)
              End Sub)
     End Sub
 

@@ -29,8 +29,18 @@ Public Class FichierTests
                  fnImage(100, 60)
                  Dim vFichier = IO.Path.Combine(vDossierTest, "enregistree.jpg")
                  IO.File.Delete(vFichier)
-                 fnDialogueFichier("Enregistrer sous...", vFichier)
+                 ' Dans un dossier absent : l'échec est dit et le dialogue, resté ouvert, reçoit un autre nom
+                 Dim vAbsent = IO.Path.Combine(vDossierTest, "absent", "enregistree.jpg")
+                 Dim vMessage As Boolean = False
+                 fnDialogueFichier("Enregistrer sous...", vAbsent)
+                 fnQuandVisible("MessageBoxForm", Sub(f)
+                                                      vMessage = True
+                                                      f.Close()
+                                                      fnDialogueFichier("Enregistrer sous...", vFichier)
+                                                  End Sub)
                  vFenetre.Menu2.PerformClick()
+                 Assert.True(vMessage)
+                 Assert.DoesNotContain(vAbsent, vObjHistorique.Items)
                  Assert.Equal({&HFF, &HD8}, IO.File.ReadAllBytes(vFichier).Take(2).Select(Function(b) CInt(b)))
                  Assert.Equal(vFichier, Programme.Forms.fMain_sub.Text)
              End Sub)
@@ -51,7 +61,7 @@ Public Class FichierTests
     Public Sub MiseEnPageApercuEtImpressionEnPdf()
         fnUI(Sub()
                  Dim vFenetre = fnPrincipale()
-                 fnImage(100, 60)
+                 fnImage(100, 2000)
                  fnQuandVisible("DialogForm", Sub(f)
                                                   fnControles(f).OfType(Of RadioButton).First(Function(r) r.Text.Replace("&", "") = "Landscape").Checked = True
                                                   f.AcceptButton.PerformClick()
@@ -65,6 +75,9 @@ Public Class FichierTests
                                                       End Sub)
                  vFenetre.Menu11.PerformClick()
                  Assert.NotNull(vApercu)
+                 ' Une image haute et étroite est réduite à la hauteur de la page
+                 Dim vImprimee As Image = GetType(clsPrintImage).GetField("vPrintImage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(vObjPrint)
+                 Assert.True(vImprimee.Height <= vObjPrint.vPrintDocument.DefaultPageSettings.Bounds.Height * 0.9 + 1)
                  Dim vPdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
                  Dim vAvant = If(IO.Directory.Exists(vPdf), IO.Directory.GetFiles(vPdf).Length, 0)
                  fnQuandVisible("DialogForm", Sub(f) f.AcceptButton.PerformClick())
