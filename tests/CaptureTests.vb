@@ -34,11 +34,8 @@ Public Class CaptureTests
                                                            Assert.True(fnAttendre(Function() Programme.Forms.fCapturer.Visible))
                                                            Dim vCapture = Programme.Forms.fCapturer
                                                            fnCliquer(vCapture, 100, 120)
-                                                           ' Y tenue plusieurs tours : bloquée une fois ; un appui la débloque
-                                                           fnXdotool("keydown y")
-                                                           Assert.True(fnAttendre(Function() vCapture.Label2.ForeColor = Color.LightGray))
-                                                           Assert.False(fnAttendre(Function() vCapture.Label2.ForeColor <> Color.LightGray, 0.5))
-                                                           fnXdotool("keyup y")
+                                                           ' Y tenue bloque l'axe une fois ; un appui le débloque
+                                                           fnTenirTouche("y", vCapture.Label2)
                                                            fnXdotool("key y")
                                                            Assert.True(fnAttendre(Function() vCapture.Label2.ForeColor = Color.Black))
                                                            fnCliquer(vCapture, 300, 270)
@@ -58,11 +55,7 @@ Public Class CaptureTests
                                              vFenetre.Button4.PerformClick()
                                              Assert.True(fnAttendre(Function() Programme.Forms.fCapturerZone.objDeplacer.Visible))
                                              Dim vZone = Programme.Forms.fCapturerZone
-                                             ' X tenue plusieurs tours de minuterie : l'axe X est bloqué une fois
-                                             fnXdotool("keydown x")
-                                             Assert.True(fnAttendre(Function() vZone.Label1.ForeColor = Color.LightGray))
-                                             Assert.False(fnAttendre(Function() vZone.Label1.ForeColor <> Color.LightGray, 0.5))
-                                             fnXdotool("keyup x")
+                                             fnTenirTouche("x", vZone.Label1)
                                              Cursor.Position = New Point(300, 250)
                                              fnAppeler(vZone.objDeplacer, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                                              Cursor.Position = New Point(350, 280)

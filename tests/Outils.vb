@@ -137,6 +137,15 @@ Public Module Outils
         Process.Start(New ProcessStartInfo("xdotool", vfnArguments) With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
+    ' Touche X ou Y tenue plusieurs tours de minuterie : le blocage de l'axe bascule une seule fois,
+    ' son libellé reste grisé
+    Public Sub fnTenirTouche(ByVal vfnTouche As String, ByVal vfnLibelle As Label)
+        fnXdotool("keydown " & vfnTouche)
+        Assert.True(fnAttendre(Function() vfnLibelle.ForeColor = Color.LightGray))
+        Assert.False(fnAttendre(Function() vfnLibelle.ForeColor <> Color.LightGray, 0.5))
+        fnXdotool("keyup " & vfnTouche)
+    End Sub
+
     ' Le pointeur va au point d'écran, la minuterie de la fenêtre le lit, puis on clique
     Public Sub fnCliquer(ByVal vfnFenetre As Form, ByVal x As Integer, ByVal y As Integer)
         Cursor.Position = New Point(x, y)

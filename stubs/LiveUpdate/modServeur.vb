@@ -20,22 +20,14 @@ Module modServeur
         Do
             Using vClient As TcpClient = vEcoute.AcceptTcpClient()
                 Dim vFlux As IO.Stream = vClient.GetStream()
-                Dim vLecteur As New IO.StreamReader(vFlux)
-                Dim vRequete As String = vLecteur.ReadLine()
-                Console.WriteLine(vRequete)
-                Do While vLecteur.ReadLine() <> ""
-                Loop
+                Dim vRequete As String = fnLireDemande(vFlux)
                 If vRequete.StartsWith("CONNECT ") Then
                     Dim vEtabli = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 Connection established" & vbCrLf & vbCrLf)
                     vFlux.Write(vEtabli, 0, vEtabli.Length)
                     Dim vChiffre As New Security.SslStream(vFlux)
                     vChiffre.AuthenticateAsServer(vCertificat)
                     vFlux = vChiffre
-                    vLecteur = New IO.StreamReader(vFlux)
-                    vRequete = vLecteur.ReadLine()
-                    Console.WriteLine(vRequete)
-                    Do While vLecteur.ReadLine() <> ""
-                    Loop
+                    vRequete = fnLireDemande(vFlux)
                 End If
                 Dim vReponse As String = "A jour"
                 Dim vDemandee As Version = Nothing
@@ -49,5 +41,15 @@ Module modServeur
             End Using
         Loop
     End Sub
+
+    ' La ligne de la demande, notée, après laquelle les en-têtes sont passés
+    Private Function fnLireDemande(ByVal vfnFlux As IO.Stream) As String
+        Dim vLecteur As New IO.StreamReader(vfnFlux)
+        Dim vRequete As String = vLecteur.ReadLine()
+        Console.WriteLine(vRequete)
+        Do While vLecteur.ReadLine() <> ""
+        Loop
+        Return vRequete
+    End Function
 
 End Module
