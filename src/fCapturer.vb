@@ -118,32 +118,32 @@ Public Class fCapturer
 
     Public Sub fnRectangleSelection()
 
-        Dim vTemp(3) As Integer
-        vTemp(0) = vPositionXY(2)
-        vTemp(1) = vPositionXY(3)
-        vTemp(2) = (vPositionXY(0) - vDecalageEcran) - vPositionXY(2)
-        vTemp(3) = (vPositionXY(1) - vDecalageEcran) - vPositionXY(3)
+        Dim vCadre(3) As Integer
+        vCadre(0) = vPositionXY(2)
+        vCadre(1) = vPositionXY(3)
+        vCadre(2) = (vPositionXY(0) - vDecalageEcran) - vPositionXY(2)
+        vCadre(3) = (vPositionXY(1) - vDecalageEcran) - vPositionXY(3)
 
         ' Dragging left or up makes the cursor the top-left corner: start 100, cursor 40 gives
         ' Left 40, Width 60.
-        If vTemp(2) < 0 Then
+        If vCadre(2) < 0 Then
 
-            vTemp(0) = vPositionXY(0) - vDecalageEcran
-            vTemp(2) = Math.Abs(vTemp(2))
-
-        End If
-
-        If vTemp(3) < 0 Then
-
-            vTemp(1) = vPositionXY(1) - vDecalageEcran
-            vTemp(3) = Math.Abs(vTemp(3))
+            vCadre(0) = vPositionXY(0) - vDecalageEcran
+            vCadre(2) = Math.Abs(vCadre(2))
 
         End If
 
-        Shape1.Left = vTemp(0)
-        Shape1.Top = vTemp(1)
-        Shape1.Width = vTemp(2)
-        Shape1.Height = vTemp(3)
+        If vCadre(3) < 0 Then
+
+            vCadre(1) = vPositionXY(1) - vDecalageEcran
+            vCadre(3) = Math.Abs(vCadre(3))
+
+        End If
+
+        Shape1.Left = vCadre(0)
+        Shape1.Top = vCadre(1)
+        Shape1.Width = vCadre(2)
+        Shape1.Height = vCadre(3)
 
     End Sub
 

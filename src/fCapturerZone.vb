@@ -9,7 +9,7 @@ Public Class fCapturerZone
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Me.Click, AddressOf fCapturer_Click
+        AddHandler Me.Click, AddressOf fCapturerZone_Click
     End Sub
 
     Private Sub fCapturerZone_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -148,7 +148,7 @@ Public Class fCapturerZone
     End Sub
 
     ' Capture : la partie de l'écran figé sous le cadre
-    Private Sub fCapturer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub fCapturerZone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TimerMain.Enabled = False
         Call fnCapturerCadre(New Rectangle(Shape1.Location, Shape1.Size))
         Me.Close()

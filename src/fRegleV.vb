@@ -57,7 +57,7 @@ Public Class fRegleV
         If Me.Top <> Control.MousePosition.Y - vPosition(1) Then Me.Top = Control.MousePosition.Y - vPosition(1)
     End Sub
 
-    Private Sub fRegleH_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub fRegleV_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         'Stockage de la postion de la souris par rapport à la bordure supérieure de la fenetre
         vPosition(0) = Control.MousePosition.X - Me.Left
         vPosition(1) = Control.MousePosition.Y - Me.Top
@@ -69,7 +69,7 @@ Public Class fRegleV
 
     End Sub
 
-    Private Sub fRegleH_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub fRegleV_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         'Interruption du déplacement
         TimerDeplacer.Enabled = False
         TimerMain.Enabled = True

@@ -37,7 +37,7 @@ Module modLiveUpdate
         ' No progress UI, a 30000 ms (30 s) timeout, and the temp file is overwritten. The reply
         ' comes over https, so the link in it is the server's own.
         My.Computer.Network.DownloadFile("https://www.galrimex.com/live_update.php?vID=" & vfnLogID & "&vVersion=" & Application.ProductVersion, vCheminFichierTemp, Nothing, Nothing, False, 30000, True, FileIO.UICancelOption.ThrowException)
-        Dim vLiveUpdate = fnLiveUpdate(vCheminFichierTemp)
+        Dim vLiveUpdate = fnLireReponse(vCheminFichierTemp)
 
         ' The reply is a 17-character marker followed by the download link.
         If Mid(vLiveUpdate, 1, 17) = "###OUT OF DATE###" Then 'Version plus à jour
@@ -60,7 +60,7 @@ Module modLiveUpdate
     ''' <summary>
     ''' Reads the whole reply, then deletes the temp file.
     ''' </summary>
-    Private Function fnLiveUpdate(ByVal vfnChemin As String) As String
+    Private Function fnLireReponse(ByVal vfnChemin As String) As String
         On Error Resume Next
         Dim vObjFiles = CreateObject("Scripting.FileSystemObject")
         Dim vFichier = vObjFiles.OpenTextFile(vfnChemin, 1, True)
