@@ -38,9 +38,7 @@ Public Class clsPrintImage
         ' width and the height of the area. For example, 765x990 and a 1000x500 image give 0.765,
         ' so 765x382 (CInt rounds 382.5 to even); a 100x2000 image gives 0.495, so 50x990.
         vEchelle = Math.Min(fnTailleDocument.X / vPrintImage.Width, fnTailleDocument.Y / vPrintImage.Height)
-        Dim icb As New IntPtr ' initialisation vide exigée
-        Dim img As Image = vPrintImage.GetThumbnailImage(CInt(vPrintImage.Width * vEchelle), CInt(vPrintImage.Height * vEchelle), Nothing, icb)
-        vPrintImage = img
+        vPrintImage = vPrintImage.GetThumbnailImage(CInt(vPrintImage.Width * vEchelle), CInt(vPrintImage.Height * vEchelle), Nothing, IntPtr.Zero)
 
     End Sub
 

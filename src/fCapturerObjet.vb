@@ -22,7 +22,6 @@ Partial Public Class fCapturerObjet
 #Region "Afficher astuces et lancer la capture"
     Private Sub fCapturerObjet_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
-        ' CBool throws if the "Astuces" value is not a boolean string.
         If fnLireINI(vFichierConfig, "Config", "Astuces") <> "False" Then
             ' This call is modal, so tracking starts only after the tips dialog closes.
             fAstuces2.ShowDialog()

@@ -64,11 +64,11 @@ Public Class fCapturerZone
         Call fnEtatInfosBlocageAxes(Label1, Label3, vBloquerX)
         Call fnEtatInfosBlocageAxes(Label2, Label4, vBloquerY)
 
-        Label1.Text = "X : " & CStr(Shape1.Left)
-        Label2.Text = "Y : " & CStr(Shape1.Top)
+        Label1.Text = "X : " & Shape1.Left
+        Label2.Text = "Y : " & Shape1.Top
         ' Shows one more than Width and Height, so a Width of 99 reads as L : 100.
-        Label3.Text = "L : " & CStr(Shape1.Width + 1)
-        Label4.Text = "H : " & CStr(Shape1.Height + 1)
+        Label3.Text = "L : " & (Shape1.Width + 1)
+        Label4.Text = "H : " & (Shape1.Height + 1)
 
         ' While a drag runs, both handles stay hidden and are not repositioned. They reappear on
         ' the first tick after MouseUp.
@@ -80,8 +80,8 @@ Public Class fCapturerZone
         objDeplacer.Top = CInt(Shape1.Top + Shape1.Height / 2 - objDeplacer.Height / 2)
         If Not objDeplacer.Visible Then objDeplacer.Visible = True
 
-        objTaille.Left = CInt(Shape1.Left + Shape1.Width - 3)
-        objTaille.Top = CInt(Shape1.Top + Shape1.Height - 3)
+        objTaille.Left = Shape1.Left + Shape1.Width - 3
+        objTaille.Top = Shape1.Top + Shape1.Height - 3
         If Not objTaille.Visible Then objTaille.Visible = True
 
     End Sub

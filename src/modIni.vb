@@ -41,10 +41,9 @@ Module modINI
 
         Dim vValRetour As String
         Dim valNull As String = ""
-        Dim lAppelOK As Integer
         Dim LpRetour As New System.Text.StringBuilder(MAX_ENTRY)
         Try
-            lAppelOK = GetPrivateProfileString(vfnEntete, _
+            GetPrivateProfileString(vfnEntete, _
                 vfnVariable, valNull, LpRetour, MAX_ENTRY, vfnFichier)
             vValRetour = LpRetour.ToString
         Catch

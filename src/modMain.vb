@@ -274,14 +274,13 @@ Module modMain
 
     Public Sub fnRedimensionnerImage(ByVal vfnPictureBox As PictureBox, ByVal vfnLargeur As Long, ByVal vfnHauteur As Long)
         Dim vBitmap As Bitmap = New Bitmap(vfnPictureBox.Image)
-        Dim lpImage As IntPtr
-        Dim vImage As Image = vBitmap.GetThumbnailImage(vfnLargeur, vfnHauteur, Nothing, lpImage)
+        Dim vImage As Image = vBitmap.GetThumbnailImage(vfnLargeur, vfnHauteur, Nothing, IntPtr.Zero)
         vBitmap.Dispose()
         vfnPictureBox.Image = vImage
     End Sub
 
     Public Sub fnEtatInfosBlocageAxes(ByVal vfnLabelA As Label, ByVal vfnLabelB As Label, ByVal vfnBlocage As Boolean)
-        Dim vColor As Color = New Color
+        Dim vColor As Color
         If vfnBlocage = True Then
             vColor = Color.LightGray
         Else
