@@ -100,9 +100,11 @@ ErreurImpression:
         vPrintImage = vfnImage
         vPrintEntete = vfnEntete
         fnAdapterImage()
-        ' The preview swaps in its own print controller; the previous one is put back so that a
+        ' The preview swaps in its own print controller only over a plain one, so the document is
+        ' given a plain one (a print leaves the printer's); the previous one is put back so that a
         ' later print still reaches the printer.
         Dim vControleur As PrintController = vPrintDocument.PrintController
+        vPrintDocument.PrintController = New StandardPrintController
         Dlg.ShowDialog()
         vPrintDocument.PrintController = vControleur
         Dlg.Dispose()

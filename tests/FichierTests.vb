@@ -83,6 +83,12 @@ Public Class FichierTests
                  fnQuandVisible("DialogForm", Sub(f) f.AcceptButton.PerformClick())
                  vFenetre.Menu10.PerformClick()
                  Assert.True(fnAttendre(Function() IO.Directory.Exists(vPdf) AndAlso IO.Directory.GetFiles(vPdf).Length > vAvant, 60))
+                 ' Un aperçu après une impression montre la page et ne l'imprime pas
+                 Dim vEnApercu As Boolean
+                 AddHandler vObjPrint.vPrintDocument.EndPrint, Sub(s, e) vEnApercu = vObjPrint.vPrintDocument.PrintController.IsPreview
+                 fnQuandVisible("PrintPreviewDialog", Sub(f) f.Close())
+                 vFenetre.Menu11.PerformClick()
+                 Assert.True(vEnApercu)
              End Sub)
     End Sub
 
